@@ -10,7 +10,7 @@ Public Class Form1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim KeyPath As String = "SOFTWARE\Policies\Microsoft\EDGE"
-        Dim KeyLabel As String = "SuppressUnsupportedOSWarning"
+        Dim ValueName As String = "SuppressUnsupportedOSWarning"
         Dim KeyValue As Int32 = 1
 
         ' Writing under LocalMachine needs administrator rights; without them, opening for write
@@ -23,14 +23,14 @@ Public Class Form1
         If EdgeRegistryKey Is Nothing Then
             EdgeRegistryKey = Registry.LocalMachine.CreateSubKey(KeyPath)
         End If
-        EdgeRegistryKey.SetValue(KeyLabel, KeyValue, RegistryValueKind.DWord)
+        EdgeRegistryKey.SetValue(ValueName, KeyValue, RegistryValueKind.DWord)
         EdgeRegistryKey.Close()
         MessageBox.Show("注册表修改完成，请重启Egde浏览器！")
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim KeyPath As String = "SOFTWARE\Policies\Google\Chrome"
-        Dim KeyLabel As String = "SuppressUnsupportedOSWarning"
+        Dim ValueName As String = "SuppressUnsupportedOSWarning"
         Dim KeyValue As Int32 = 1
 
         ' Chrome's value goes under CurrentUser, so it applies only to the account running this
@@ -41,7 +41,7 @@ Public Class Form1
             GoogleRegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath)
         End If
 
-        GoogleRegistryKey.SetValue(KeyLabel, KeyValue, RegistryValueKind.DWord)
+        GoogleRegistryKey.SetValue(ValueName, KeyValue, RegistryValueKind.DWord)
         GoogleRegistryKey.Close()
         MessageBox.Show("注册表修改完成，请重启谷歌浏览器！")
     End Sub

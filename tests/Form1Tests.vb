@@ -6,7 +6,7 @@ Imports Xunit
 Public Class Form1Tests
     Const EdgeKeyPath As String = "SOFTWARE\Policies\Microsoft\EDGE"
     Const ChromeKeyPath As String = "SOFTWARE\Policies\Google\Chrome"
-    Const KeyLabel As String = "SuppressUnsupportedOSWarning"
+    Const ValueName As String = "SuppressUnsupportedOSWarning"
 
     ' Clicks the named button on a shown Form1, dismisses the modal message box that follows and
     ' returns its text (Mono keeps it in the box's msgbox_text field).
@@ -29,8 +29,8 @@ Public Class Form1Tests
 
     Private Shared Sub AssertWarningSuppressed(root As RegistryKey, keyPath As String)
         Using key = root.OpenSubKey(keyPath)
-            Assert.Equal(RegistryValueKind.DWord, key.GetValueKind(KeyLabel))
-            Assert.Equal(1, key.GetValue(KeyLabel))
+            Assert.Equal(RegistryValueKind.DWord, key.GetValueKind(ValueName))
+            Assert.Equal(1, key.GetValue(ValueName))
         End Using
     End Sub
 
@@ -44,7 +44,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub EdgeButtonOverwritesAnExistingValue()
         Using key = Registry.LocalMachine.CreateSubKey(EdgeKeyPath)
-            key.SetValue(KeyLabel, 0, RegistryValueKind.DWord)
+            key.SetValue(ValueName, 0, RegistryValueKind.DWord)
         End Using
         Assert.Equal("注册表修改完成，请重启Egde浏览器！", ClickAndReadMessage("Button1"))
         AssertWarningSuppressed(Registry.LocalMachine, EdgeKeyPath)
